@@ -26,7 +26,6 @@ Partial Public Class Form1
             fpSpread.Sheets.Remove(fpSpread_Sheet1)
             fpSpread.ActiveSheet = fpSpread.Sheets(0)
 
-            s.Close()
             Dim info As PrintInfo = New PrintInfo
             info.PrintToPdf = True
             info.PdfFileName = Windows.Forms.Application.StartupPath & "\" & intaa.ToString & ".pdf"
@@ -43,6 +42,7 @@ Partial Public Class Form1
             info.ZoomFactor = 0.9F
             fpSpread.ActiveSheet.PrintInfo = info
             fpSpread.SafePrint(fpSpread, -1)
+            s.Close()
         Next
     End Sub
 
