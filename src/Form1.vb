@@ -12,10 +12,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        Dim intaa As Integer = 0
         ' Runs 501 times, because both bounds of 0 To 500 are included. The counter also names the
         ' output files 0.pdf through 500.pdf.
-        For intaa = 0 To 500
+        For fileNumber As Integer = 0 To 500
             Dim s As WindowsApplication1.Fendetix.PRINETRA.EP.CloseContactReport.Service.Report.ReportForm = New WindowsApplication1.Fendetix.PRINETRA.EP.CloseContactReport.Service.Report.ReportForm
             s.Show()
             s.Hide()
@@ -28,7 +27,7 @@ Partial Public Class Form1
 
             Dim info As PrintInfo = New PrintInfo
             info.PrintToPdf = True
-            info.PdfFileName = Windows.Forms.Application.StartupPath & "\" & intaa.ToString & ".pdf"
+            info.PdfFileName = Windows.Forms.Application.StartupPath & "\" & fileNumber.ToString & ".pdf"
             info.BestFitWithSpan = True
             info.PdfWriteMode = PdfWriteMode.[New]
             info.Orientation = PrintOrientation.Landscape
