@@ -15,7 +15,7 @@ Partial Public Class Form1
         ' Runs 501 times, because both bounds of 0 To 500 are included. The counter also names the
         ' output files 0.pdf through 500.pdf.
         For fileNumber As Integer = 0 To 500
-            Dim s As WindowsApplication1.Fendetix.PRINETRA.EP.CloseContactReport.Service.Report.ReportForm = New WindowsApplication1.Fendetix.PRINETRA.EP.CloseContactReport.Service.Report.ReportForm
+            Dim s As New WindowsApplication1.Fendetix.PRINETRA.EP.CloseContactReport.Service.Report.ReportForm
             s.Show()
             s.Hide()
             fpSpread = s.fpSpread
