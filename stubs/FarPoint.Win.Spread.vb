@@ -45,9 +45,9 @@ Namespace Global.FarPoint.Win.Spread
         Public Sub SafePrint(spread As FpSpread, sheet As Integer)
             For Each view As SheetView In If(sheet = -1, spread.Sheets, {spread.Sheets(sheet)})
                 Dim info = view.PrintInfo, document As New PdfDocument(), page = document.AddPage()
-                Dim a = info.PaperSize.Width * 0.72, b = info.PaperSize.Height * 0.72
-                page.Width = If(info.Orientation = PrintOrientation.Landscape, Math.Max(a, b), Math.Min(a, b))
-                page.Height = a + b - page.Width.Point
+                Dim paperWidth = info.PaperSize.Width * 0.72, paperHeight = info.PaperSize.Height * 0.72
+                page.Width = If(info.Orientation = PrintOrientation.Landscape, Math.Max(paperWidth, paperHeight), Math.Min(paperWidth, paperHeight))
+                page.Height = paperWidth + paperHeight - page.Width.Point
                 Dim size = 10 * info.ZoomFactor, left = 36.0
                 If info.Centering = Centering.Horizontal Then left = (page.Width.Point - view.Rows.Max(Function(r) r.Length) * size * 10) / 2
                 Using graphics = XGraphics.FromPdfPage(page)
