@@ -48,12 +48,12 @@ Namespace Global.FarPoint.Win.Spread
                 Dim paperWidth = info.PaperSize.Width * 0.72, paperHeight = info.PaperSize.Height * 0.72
                 page.Width = If(info.Orientation = PrintOrientation.Landscape, Math.Max(paperWidth, paperHeight), Math.Min(paperWidth, paperHeight))
                 page.Height = paperWidth + paperHeight - page.Width.Point
-                Dim size = 10 * info.ZoomFactor, left = 36.0
+                Dim size = 10 * info.ZoomFactor, left = 36.0, font As New XFont("DejaVu Sans", size)
                 If info.Centering = Centering.Horizontal Then left = (page.Width.Point - view.Rows.Max(Function(r) r.Length) * size * 10) / 2
                 Using graphics = XGraphics.FromPdfPage(page)
                     For r = 0 To view.Rows.Count - 1
                         For c = 0 To view.Rows(r).Length - 1
-                            graphics.DrawString(view.Rows(r)(c), New XFont("DejaVu Sans", size), XBrushes.Black, left + c * size * 10, 36 + r * size * 2)
+                            graphics.DrawString(view.Rows(r)(c), font, XBrushes.Black, left + c * size * 10, 36 + r * size * 2)
                         Next
                     Next
                 End Using
